@@ -179,7 +179,7 @@ Public Class ImgConv
         ' written, and save_image still returns the path.
         On Error Resume Next
         'extrace dir path from new_fn
-        Dim new_dir_path As String = new_fileName.Substring(0, InStrRev(new_fileName, "\") - 1)
+        Dim new_dir_path As String = new_fileName.Substring(0, InStrRev(new_fileName, IO.Path.DirectorySeparatorChar) - 1)
 
         Dim iEParameters As New System.Drawing.Imaging.EncoderParameters(1)
         iEParameters.Param(0) = New System.Drawing.Imaging.EncoderParameter(Drawing.Imaging.Encoder.Quality, quality)
@@ -206,16 +206,16 @@ Public Class ImgConv
         Dim today As String = Date.Today.ToString("dd-MM-yyyy")
 
         'create compressed images directroy if it doesnt exists
-        current_library_path = old_file_path.Substring(0, InStrRev(old_file_path, "\") - 1)
+        current_library_path = old_file_path.Substring(0, InStrRev(old_file_path, IO.Path.DirectorySeparatorChar) - 1)
 
-        ' InStrRev is 1-based, so its result is the 0-based index just after the last backslash.
+        ' InStrRev is 1-based, so its result is the 0-based index just after the last separator.
         ' For C:\a\b.jpg it is 5, giving "b.jpg"; the next line cuts at the last dot, giving "b".
-        Dim current_file As String = old_file_path.Substring(InStrRev(old_file_path, "\"))
+        Dim current_file As String = old_file_path.Substring(InStrRev(old_file_path, IO.Path.DirectorySeparatorChar))
         current_file = current_file.Substring(0, InStrRev(current_file, ".") - 1)
 
         ' Sources that differ only in extension, such as cat.png and cat.bmp, map to the same
         ' output path, so the later save lands on the earlier one.
-        saved_dir = current_library_path + "\" + new_dir + today + "\" + current_file + file_type
+        saved_dir = current_library_path + IO.Path.DirectorySeparatorChar + new_dir + today + IO.Path.DirectorySeparatorChar + current_file + file_type
 
         If My.Computer.FileSystem.FileExists(old_file_path) Then
             Dim full_new_path_dir_str As String
@@ -227,7 +227,7 @@ Public Class ImgConv
             If Not dont_compress_chkbox.Checked Then
                 CompressAndSaveImage(new_image, saved_dir, compression_level)
             Else
-                full_new_path_dir_str = saved_dir.Substring(0, InStrRev(saved_dir, "\") - 1)
+                full_new_path_dir_str = saved_dir.Substring(0, InStrRev(saved_dir, IO.Path.DirectorySeparatorChar) - 1)
 
                 If Not My.Computer.FileSystem.DirectoryExists(full_new_path_dir_str) Then
                     My.Computer.FileSystem.CreateDirectory(full_new_path_dir_str)
@@ -268,10 +268,10 @@ Public Class ImgConv
             ' 800x600 shows as "1.33 : 1".
             after_aspect_lbl.Text = "Aspect ratio: " + Format(new_image.Width / new_image.Height, "0.00") + " : 1"
 
-            ' Deletes the whole temporary dated folder; the path keeps its trailing backslash.
+            ' Deletes the whole temporary dated folder; the path keeps its trailing separator.
             ' This works only because get_image_from_file has already closed its stream on the
             ' file.
-            My.Computer.FileSystem.DeleteDirectory(saved_file_path.Substring(0, InStrRev(saved_file_path, "\")), FileIO.DeleteDirectoryOption.DeleteAllContents)
+            My.Computer.FileSystem.DeleteDirectory(saved_file_path.Substring(0, InStrRev(saved_file_path, IO.Path.DirectorySeparatorChar)), FileIO.DeleteDirectoryOption.DeleteAllContents)
         End If
 
 
@@ -282,7 +282,7 @@ Public Class ImgConv
             Dim saved_file_path As String = save_image(image_name, "Compressed ")
 
             If saved_file_path <> "" Then
-                MsgBox("All files has been saved to:" + vbNewLine + saved_file_path.Substring(0, InStrRev(saved_file_path, "\")))
+                MsgBox("All files has been saved to:" + vbNewLine + saved_file_path.Substring(0, InStrRev(saved_file_path, IO.Path.DirectorySeparatorChar)))
             End If
         End If
 
@@ -301,7 +301,7 @@ Public Class ImgConv
             Next
 
             If saved_file_path <> "" Then
-                MsgBox("All files has been saved to:" + vbNewLine + saved_file_path.Substring(0, InStrRev(saved_file_path, "\")))
+                MsgBox("All files has been saved to:" + vbNewLine + saved_file_path.Substring(0, InStrRev(saved_file_path, IO.Path.DirectorySeparatorChar)))
             End If
 
         End If
@@ -325,7 +325,7 @@ Public Class ImgConv
         ' path by combo index.
         For Each fn As String In selected_files
             image_names.Add(fn)
-            File_Cbox.Items.Add(fn.Substring(InStrRev(fn, "\")))
+            File_Cbox.Items.Add(fn.Substring(InStrRev(fn, IO.Path.DirectorySeparatorChar)))
         Next
 
         ' Setting the index raises SelectedIndexChanged, which loads the first image, so both
@@ -333,7 +333,7 @@ Public Class ImgConv
         File_Cbox.SelectedIndex = 0
 
         file_count_lbl.Text = image_names.Count.ToString + " Images Loaded."
-        path_lbl.Text = "Base Directoy: " + image_names.Item(0).Substring(0, InStrRev(image_names.Item(0), "\"))
+        path_lbl.Text = "Base Directoy: " + image_names.Item(0).Substring(0, InStrRev(image_names.Item(0), IO.Path.DirectorySeparatorChar))
 
         'enable scale and resize options
         resize_mode_Cbox.Enabled = True
