@@ -50,9 +50,13 @@ Public MustInherit Class Window
     Protected Sub OpenFiles(ByVal ParamArray names() As String)
         Answer(Function(f) f.Text = "Select Image Files",
                Sub(dialog)
-                   Dim typed As String = String.Join(" ", names.Select(Function(n) """" & Path(n) & """"))
-                   dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = """.""").Text = typed
-                   dialog.Controls.OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
+                   ' As a person does: go to the folder, then name the files in it.
+                   Dim file_name As ComboBox = dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = """.""")
+                   Dim open As Button = dialog.Controls.OfType(Of Button)().First(Function(c) c.Text = "Open")
+                   file_name.Text = folder
+                   open.PerformClick()
+                   file_name.Text = String.Join(" ", names.Select(Function(n) """" & n & """"))
+                   open.PerformClick()
                End Sub)
         form.open_files_btn.PerformClick()
     End Sub
