@@ -44,13 +44,13 @@ Public Class ImgConv
     End Sub
 
     'returns image from file. coded this way because if we do imgage.fromfile(file_path) the file will be locked
-    'till iamge.dispose()
+    'till iamge.dispose(). The file is read whole and closed; the image keeps the memory stream it
+    'still reads from.
     Public Function get_image_from_file(ByVal file_name As String) As Image
         Dim temp_image As Image
-        Dim fs As New IO.FileStream(file_name, IO.FileMode.Open, IO.FileAccess.Read)
+        Dim fs As New IO.MemoryStream(IO.File.ReadAllBytes(file_name))
 
         temp_image = Image.FromStream(fs)
-        fs.Dispose()
 
         Return temp_image
     End Function
@@ -90,9 +90,10 @@ Public Class ImgConv
                 g.DrawImage(img, CInt(img.Width / 2 - newX / 2), CInt(img.Height / 2 - newY / 2), newX, newY)
 
             Case "Scale"        'resize by the scale % leaving original ratio
-                ' 1024x768 at 75 gives 768x576. Int truncates, so 333 at 50 gives 166.
-                newX = Int(img.Width / 100 * scale)
-                newY = Int(img.Height / 100 * scale)
+                ' 1024x768 at 75 gives 768x576. Int truncates, so 333 at 50 gives 166; a side
+                ' never goes below 1, so scale 0 gives 1x1.
+                newX = Math.Max(Int(img.Width / 100 * scale), 1)
+                newY = Math.Max(Int(img.Height / 100 * scale), 1)
 
                 newBitmap = New Bitmap(newX, newY)
                 g = Graphics.FromImage(newBitmap)
@@ -110,7 +111,7 @@ Public Class ImgConv
                 ' centred. Example: 800x600 at 100 gives an 800x800 canvas with the image at (0,
                 ' 100). At 50 the canvas is 400x400 and the image is drawn at (-200, -100), so
                 ' only its middle shows.
-                Dim side_size As Integer = Math.Max(newX, newY)
+                Dim side_size As Integer = Math.Max(Math.Max(newX, newY), 1)
 
                 newBitmap = New Bitmap(side_size, side_size)
 
@@ -144,6 +145,7 @@ Public Class ImgConv
         End Select
 
         g.Dispose()
+        If Not newBitmap Is img Then img.Dispose()
         Return newBitmap
     End Function
 
@@ -175,9 +177,8 @@ Public Class ImgConv
     ''' </summary>
     Public Sub CompressAndSaveImage(ByVal img As Drawing.Image, ByVal new_fileName As String, ByVal quality As Long)
 
-        ' A failure in the codec lookup, folder creation or save is skipped silently. No file is
-        ' written, and save_image still returns the path.
-        On Error Resume Next
+        ' A failure in the codec lookup, folder creation or save is raised to save_image, which
+        ' shows it.
         'extrace dir path from new_fn
         Dim new_dir_path As String = new_fileName.Substring(0, InStrRev(new_fileName, IO.Path.DirectorySeparatorChar) - 1)
 
@@ -197,7 +198,7 @@ Public Class ImgConv
     ''' Builds "&lt;source folder&gt;\&lt;new_dir&gt;&lt;date&gt;\&lt;name&gt;&lt;file_type&gt;".
     ''' For example, C:\pics\cat.png with "Compressed " and ".jpg" gives C:\pics\Compressed
     ''' dd-MM-yyyy\cat.jpg. The path is returned even when the source is missing and nothing is
-    ''' written.
+    ''' written. A failed save shows its error and returns "".
     ''' </summary>
     Private Function save_image(ByVal old_file_path As String, ByVal new_dir As String) As String
         Dim saved_dir As String = ""
@@ -220,9 +221,11 @@ Public Class ImgConv
         If My.Computer.FileSystem.FileExists(old_file_path) Then
             Dim full_new_path_dir_str As String
 
-            ' The text boxes convert implicitly to Integer. Only Center and Stretch use them;
-            ' Scale and Square use scale_size.
-            Dim new_image As Image = Resize_image(old_file_path, width_tbox.Text, height_tbox.Text, resize_mode, scale_size)
+            ' Val reads an empty box as 0, which falls back to the original size. Only Center and
+            ' Stretch use the boxes; Scale and Square use scale_size.
+            Dim new_image As Image = Resize_image(old_file_path, Val(width_tbox.Text), Val(height_tbox.Text), resize_mode, scale_size)
+
+            On Error GoTo save_failed
 
             If Not dont_compress_chkbox.Checked Then
                 CompressAndSaveImage(new_image, saved_dir, compression_level)
@@ -241,6 +244,9 @@ Public Class ImgConv
         End If
 
         Return saved_dir
+save_failed:
+        MsgBox("Some Save Error Occurred:" + vbNewLine + Err.Description)
+        Return ""
     End Function
 
     Private Sub preview_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles preview_btn.Click
@@ -248,6 +254,7 @@ Public Class ImgConv
             ' The preview is written to disk and read back so the after view and size label show
             ' the encoded result, JPEG loss included.
             Dim saved_file_path As String = save_image(image_name, "Temp_Compressed ")
+            If saved_file_path = "" Then Exit Sub
             Dim new_image As Image = get_image_from_file(saved_file_path)
 
             after_image.Image = new_image
@@ -297,6 +304,7 @@ Public Class ImgConv
                 ' Only the last path is kept, so the message names the last image's folder; images
                 ' from other folders are saved beside their own originals.
                 saved_file_path = save_image(img_fn, "Compressed ")
+                If saved_file_path = "" Then Exit Sub
 
             Next
 

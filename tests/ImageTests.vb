@@ -105,6 +105,18 @@ Public Class ImageTests
     End Sub
 
     <Fact>
+    Public Sub FailedSave_ShowsTheError_NotTheSavedMessageOrAResult()
+        OpenFiles("cat.png")
+        IO.File.WriteAllText(Path("Temp_Compressed " & today), "")
+        IO.File.WriteAllText(Path("Compressed " & today), "")
+
+        For Each button As Button In {form.preview_btn, form.save_this_btn, form.save_all_btn}
+            Assert.StartsWith("Some Save Error Occurred:", Message(button))
+        Next
+        Assert.Null(form.after_image.Image)
+    End Sub
+
+    <Fact>
     Public Sub MissingSource_WritesNothing()
         OpenFiles("cat.png")
         IO.File.Delete(Path("cat.png"))
@@ -125,6 +137,9 @@ Public Class ImageTests
         Assert.Equal("New: 80 x 60", form.after_dimensions_lbl.Text)
         Preview("Square")
         Assert.Equal("New: 80 x 80", form.after_dimensions_lbl.Text)
+        form.width_tbox.Text = ""
+        Preview("Stretch")
+        Assert.Equal("New: 80 x 60", form.after_dimensions_lbl.Text)
     End Sub
 
     <Fact>
@@ -149,6 +164,11 @@ Public Class ImageTests
         Using img As Image = form.Resize_image(Path("dog.jpg"), 0, 0, "Scale", 34)
             Assert.Equal(New Size(13, 13), img.Size)
         End Using
+        For Each mode As String In {"Scale", "Square"}
+            Using img As Image = form.Resize_image(Path("cat.png"), 0, 0, mode, 0)
+                Assert.Equal(New Size(1, 1), img.Size)
+            End Using
+        Next
         Using img As Bitmap = form.Resize_image(Path("cat.png"), 0, 0, "Square", 100)
             Assert.Equal(New Size(80, 80), img.Size)
             Assert.Equal(0, img.GetPixel(40, 9).A)

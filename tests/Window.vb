@@ -35,11 +35,14 @@ Public MustInherit Class Window
         End Using
     End Sub
 
-    Private Sub Answer(ByVal pick As Func(Of Form, Boolean), ByVal reply As Action(Of Form))
+    ''' <summary>Replies once the picked dialog has been open for the given number of 50 ms ticks.</summary>
+    Private Sub Answer(ByVal pick As Func(Of Form, Boolean), ByVal reply As Action(Of Form), Optional ByVal ticks_open As Integer = 1)
         Dim ticker As New Timer With {.Interval = 50}
         AddHandler ticker.Tick, Sub()
                                     Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(pick)
                                     If dialog Is Nothing Then Return
+                                    ticks_open -= 1
+                                    If ticks_open > 0 Then Return
                                     ticker.Dispose()
                                     reply(dialog)
                                 End Sub
@@ -50,14 +53,17 @@ Public MustInherit Class Window
     Protected Sub OpenFiles(ByVal ParamArray names() As String)
         Answer(Function(f) f.Text = "Select Image Files",
                Sub(dialog)
-                   ' As a person does: go to the folder, then name the files in it.
+                   ' As a person does: wait for the dialog to fill its list (Mono's hangs if it
+                   ' changes folder while the list is filling), go to the folder, then name the
+                   ' files in it.
                    Dim file_name As ComboBox = dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = """.""")
                    Dim open As Button = dialog.Controls.OfType(Of Button)().First(Function(c) c.Text = "Open")
                    file_name.Text = folder
                    open.PerformClick()
                    file_name.Text = String.Join(" ", names.Select(Function(n) """" & n & """"))
                    open.PerformClick()
-               End Sub)
+               End Sub,
+               20)
         form.open_files_btn.PerformClick()
     End Sub
 
