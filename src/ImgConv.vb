@@ -276,8 +276,7 @@ save_failed:
             after_aspect_lbl.Text = "Aspect ratio: " + Format(new_image.Width / new_image.Height, "0.00") + " : 1"
 
             ' Deletes the whole temporary dated folder; the path keeps its trailing separator.
-            ' This works only because get_image_from_file has already closed its stream on the
-            ' file.
+            ' This works only because get_image_from_file has already read and closed the file.
             My.Computer.FileSystem.DeleteDirectory(saved_file_path.Substring(0, InStrRev(saved_file_path, IO.Path.DirectorySeparatorChar)), FileIO.DeleteDirectoryOption.DeleteAllContents)
         End If
 
