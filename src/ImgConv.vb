@@ -387,7 +387,7 @@ save_failed:
     End Sub
 
     'limit width anf height textbox to digits only
-    Private Sub width_height_tbox_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles width_tbox.KeyPress, height_tbox.KeyPress
+    Private Sub width_height_tbox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles width_tbox.KeyPress, height_tbox.KeyPress
         If Not Char.IsDigit(e.KeyChar) And Not Char.IsControl(e.KeyChar) And Not e.KeyChar = "." Then
             e.Handled = True
         End If
@@ -503,10 +503,10 @@ save_failed:
 
 
     'draging based the origin pictures offset
-    Private Sub before_image_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles before_image.LocationChanged
-        ' Runs on LocationChanged. after_image follows at the same relative offset, scaled by the
-        ' size ratio: before 600 wide at X -100 with after 300 wide puts after at -50. Dragging
-        ' after_image does not move before_image.
+    Private Sub before_image_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles before_image.LocationChanged
+        ' after_image follows at the same relative offset, scaled by the size ratio: before 600
+        ' wide at X -100 with after 300 wide puts after at -50. Dragging after_image does not move
+        ' before_image.
         after_image.Location = New Point(before_image.Location.X * (after_image.Size.Width / before_image.Size.Width), before_image.Location.Y * (after_image.Size.Height / before_image.Size.Height))
     End Sub
 
