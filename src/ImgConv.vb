@@ -201,7 +201,7 @@ Public Class ImgConv
     ''' written. A failed save shows its error and returns "".
     ''' </summary>
     Private Function save_image(ByVal old_file_path As String, ByVal new_dir As String) As String
-        Dim saved_dir As String = ""
+        Dim saved_file_path As String = ""
 
         ' Dashes are literal in this format, unlike "/", so the date never adds a path separator.
         Dim today As String = Date.Today.ToString("dd-MM-yyyy")
@@ -216,7 +216,7 @@ Public Class ImgConv
 
         ' Sources that differ only in extension, such as cat.png and cat.bmp, map to the same
         ' output path, so the later save lands on the earlier one.
-        saved_dir = current_library_path + IO.Path.DirectorySeparatorChar + new_dir + today + IO.Path.DirectorySeparatorChar + current_file + file_type
+        saved_file_path = current_library_path + IO.Path.DirectorySeparatorChar + new_dir + today + IO.Path.DirectorySeparatorChar + current_file + file_type
 
         If My.Computer.FileSystem.FileExists(old_file_path) Then
             Dim full_new_path_dir_str As String
@@ -228,9 +228,9 @@ Public Class ImgConv
             On Error GoTo save_failed
 
             If Not dont_compress_chkbox.Checked Then
-                CompressAndSaveImage(new_image, saved_dir, compression_level)
+                CompressAndSaveImage(new_image, saved_file_path, compression_level)
             Else
-                full_new_path_dir_str = saved_dir.Substring(0, InStrRev(saved_dir, IO.Path.DirectorySeparatorChar) - 1)
+                full_new_path_dir_str = saved_file_path.Substring(0, InStrRev(saved_file_path, IO.Path.DirectorySeparatorChar) - 1)
 
                 If Not My.Computer.FileSystem.DirectoryExists(full_new_path_dir_str) Then
                     My.Computer.FileSystem.CreateDirectory(full_new_path_dir_str)
@@ -238,12 +238,12 @@ Public Class ImgConv
 
                 ' Image.Save with only a path uses the image's own format. A freshly drawn Bitmap
                 ' has none, so GDI+ falls back to the PNG encoder, which keeps the alpha channel.
-                new_image.Save(saved_dir)
+                new_image.Save(saved_file_path)
             End If
 
         End If
 
-        Return saved_dir
+        Return saved_file_path
 save_failed:
         MsgBox("Some Save Error Occurred:" + vbNewLine + Err.Description)
         Return ""
