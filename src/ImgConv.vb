@@ -47,12 +47,9 @@ Public Class ImgConv
     'till iamge.dispose(). The file is read whole and closed; the image keeps the memory stream it
     'still reads from.
     Public Function get_image_from_file(ByVal file_name As String) As Image
-        Dim temp_image As Image
-        Dim fs As New IO.MemoryStream(IO.File.ReadAllBytes(file_name))
+        Dim image_stream As New IO.MemoryStream(IO.File.ReadAllBytes(file_name))
 
-        temp_image = Image.FromStream(fs)
-
-        Return temp_image
+        Return Image.FromStream(image_stream)
     End Function
 
     'resizing and scaling image funcion
