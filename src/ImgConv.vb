@@ -153,14 +153,14 @@ Public Class ImgConv
     Public Function GetCodecInfo(ByVal mimeType As String) As System.Drawing.Imaging.ImageCodecInfo
 
         Dim i As Integer
-        Dim j As System.Drawing.Imaging.ImageCodecInfo()
+        Dim encoders As System.Drawing.Imaging.ImageCodecInfo()
 
-        j = System.Drawing.Imaging.ImageCodecInfo.GetImageEncoders()
+        encoders = System.Drawing.Imaging.ImageCodecInfo.GetImageEncoders()
 
-        For i = 0 To j.Length - 1
-            If j(i).MimeType = mimeType Then
+        For i = 0 To encoders.Length - 1
+            If encoders(i).MimeType = mimeType Then
 
-                Return j(i)
+                Return encoders(i)
 
             End If
         Next i
