@@ -590,21 +590,21 @@ save_failed:
         resize_mode = resize_mode_Cbox.SelectedItem
 
         ' Indexes 1 and 2 are Scale and Square, which use the scale bar; Center and Stretch use
-        ' the size boxes. 0 and 1 convert to False and True.
-        Dim resize_mode_i As Boolean = (If(resize_mode_Cbox.SelectedIndex = 1 Or resize_mode_Cbox.SelectedIndex = 2, 0, 1))
+        ' the size boxes.
+        Dim size_boxes_used As Boolean = Not (resize_mode_Cbox.SelectedIndex = 1 Or resize_mode_Cbox.SelectedIndex = 2)
 
-        width_lbl.Enabled = resize_mode_i
-        width_tbox.Enabled = resize_mode_i
+        width_lbl.Enabled = size_boxes_used
+        width_tbox.Enabled = size_boxes_used
 
-        x_lbl.Enabled = resize_mode_i
-        height_lbl.Enabled = resize_mode_i
+        x_lbl.Enabled = size_boxes_used
+        height_lbl.Enabled = size_boxes_used
 
-        height_tbox.Enabled = resize_mode_i
+        height_tbox.Enabled = size_boxes_used
 
-        scale_lbl.Enabled = Not resize_mode_i
+        scale_lbl.Enabled = Not size_boxes_used
 
-        scale_bar.Enabled = Not resize_mode_i
-        scale_show_lbl.Enabled = Not resize_mode_i
+        scale_bar.Enabled = Not size_boxes_used
+        scale_show_lbl.Enabled = Not size_boxes_used
 
     End Sub
 
@@ -612,10 +612,10 @@ save_failed:
         ' Checked saves PNG with no quality setting, so the quality controls are disabled.
         file_type = If(dont_compress_chkbox.Checked, ".png", ".jpg")
 
-        Dim compression_i As Boolean = (If(dont_compress_chkbox.Checked, 0, 1))
-        compression_lbl.Enabled = compression_i
-        compression_bar.Enabled = compression_i
-        compression_show_lbl.Enabled = compression_i
+        Dim compress As Boolean = Not dont_compress_chkbox.Checked
+        compression_lbl.Enabled = compress
+        compression_bar.Enabled = compress
+        compression_show_lbl.Enabled = compress
 
     End Sub
 
